@@ -37,6 +37,7 @@ Module Main_Module
     Public Api_Url As String = "https://apps.vendor.example/Api/helpers/menualUpdateCDextraPath.php"
     Public ServerUrl As String = "https://apps.vendor.example/Api/"
     Public ServerUserDataUrl As String = "https://apps.vendor.example/Api/UserData/"
+    Public Download_Url As String = "https://apps.vendor.example/download/"
     Public Current_Financeial_Year As String = Nothing
     Public Last_Financeial_Year As String = Nothing
     Public Main_Folder_Location As String = Nothing
