@@ -1,0 +1,103 @@
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+' The tests share the program's module state and the forms' thread, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers the dialogs that the program opens while it is in use, so that no test hangs on one:
+''' a message box is closed and its text kept; any other dialog goes to the test's answer.
+''' The timer ticks inside the dialog's own message loop.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Answer As Action(Of Form)
+    Private WithEvents Ticker As New Timer With {.Interval = 100}
+
+    Public Sub New(Optional answer As Action(Of Form) = Nothing)
+        Me.Answer = answer
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Dim text As FieldInfo = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If text IsNot Nothing Then
+                Messages.Add(CStr(text.GetValue(form)))
+                form.Close()
+            ElseIf form.Modal AndAlso Answer IsNot Nothing Then
+                Answer(form)
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' The program's state for a test: the sample database that tests/run loads, and a clean
+''' ApplicationData folder beside the running program, removed again after the test.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+    Protected Shared ReadOnly DbUser As String = If(Environment.GetEnvironmentVariable("ASSIST_DB_USER"), "assist")
+    Protected Shared ReadOnly DbPass As String = If(Environment.GetEnvironmentVariable("ASSIST_DB_PASS"), "assist123")
+    Protected Shared ReadOnly DataFolder As String = Path.Combine(Application.StartupPath, "ApplicationData")
+    Protected Shared ReadOnly CurrentYear As String = GetFinancialYear(Today)
+    Protected Shared ReadOnly LastYear As String = GetFinancialYear(Today.AddYears(-1))
+    Private ReadOnly OnlineServer As String = ServerUrl
+    Private ReadOnly ShownForms As New List(Of Form)
+
+    Protected Sub New()
+        server = "localhost"
+        port = "3306"
+        dbname = "sas" & CurrentYear
+        user = DbUser
+        pass = DbPass
+        SasId = "SAS1001"
+        Gstin = "24AAACS1234F1Z5"
+        allError = ""
+        allSucess = ""
+        If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
+        Directory.CreateDirectory(DataFolder)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a form as the program would, to be hidden and closed when the test ends: under
+    ''' Mono, disposing a form that is still shown ends every later dialog on the thread.
+    ''' </summary>
+    Protected Function Open(Of T As Form)(form As T) As T
+        ShownForms.Add(form)
+        form.Show()
+        Return form
+    End Function
+
+    ''' <summary>Points the program at a port on this machine where nothing listens.</summary>
+    Protected Shared Sub OnlineServerDown()
+        ServerUrl = "http://127.0.0.1:9/Api/"
+    End Sub
+
+    Protected Shared Sub RunSql(sql As String)
+        Using con As New MySqlConnection($"server=localhost;user id={DbUser};password={DbPass}")
+            con.Open()
+            Call New MySqlCommand(sql, con).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Protected Shared Function Lines(text As String) As String()
+        Return text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).Where(Function(l) l <> "").ToArray()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form As Form In ShownForms
+            form.Hide()
+            Application.DoEvents()
+            form.Close()
+        Next
+        ServerUrl = OnlineServer
+        If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
+    End Sub
+End Class
