@@ -35,7 +35,7 @@ Module Main_Module
     Public Co_State_Code As String
     Public P_BookName As String
     Public Api_Url As String = "https://apps.vendor.example/Api/helpers/menualUpdateCDextraPath.php"
-    Public ServerUrl As String = "https://apps.vendor.example/Api/"
+    Public ServerUrl As String = If(Environment.GetEnvironmentVariable("ASSIST_SERVER_URL"), "https://apps.vendor.example/Api/")
     Public ServerUserDataUrl As String = "https://apps.vendor.example/Api/UserData/"
     Public Download_Url As String = "https://apps.vendor.example/download/"
     Public Current_Financeial_Year As String = Nothing

@@ -49,7 +49,7 @@ Public Class Online_Data_Import_Export
             datatable.Columns.Add("Created Time", GetType(String))
             Try
                 lbl_Status.BeginInvoke(Sub() lbl_Status.Text = "Checking Online User Details..")
-                Dim request As HttpWebRequest = WebRequest.Create("https://apps.orders-service.example/api/helpers/getCompOrders.php")
+                Dim request As HttpWebRequest = WebRequest.Create(If(Environment.GetEnvironmentVariable("ASSIST_ORDERS_URL"), "https://apps.orders-service.example/api/helpers/getCompOrders.php"))
                 request.Method = "POST"
                 request.ContentType = "application/json"
                 ' Parsing uses the current culture. With Bills selected both boxes are empty, so

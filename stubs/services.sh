@@ -3,6 +3,9 @@
 # - MariaDB, standing in for the accounting software's MySQL server, with stubs/sample.sql
 #   loaded into this financial year's database (sas + label) and last year's, and the user
 #   assist / assist123 that the program logs in with.
+# - The online stand-in (stubs/OnlineServer) on 127.0.0.1:8088, writing into a temp folder
+#   (ASSIST_ONLINE_FOLDER), with ASSIST_SERVER_URL and ASSIST_ORDERS_URL pointing the program
+#   at it.
 # - With no DISPLAY: Xvfb and trayer, a system tray for the NotifyIcon.
 STARTED_PIDS=()
 STARTED_MARIADB=
@@ -37,6 +40,19 @@ start_mariadb() {
     CREATE USER IF NOT EXISTS '$ASSIST_DB_USER'@'127.0.0.1' IDENTIFIED BY '$ASSIST_DB_PASS';
     GRANT ALL ON \`sas%\`.* TO '$ASSIST_DB_USER'@'localhost';
     GRANT ALL ON \`sas%\`.* TO '$ASSIST_DB_USER'@'127.0.0.1';"
+}
+
+start_online_server() {
+  local port=8088
+  dotnet build stubs/OnlineServer -nologo -v q >/dev/null
+  export ASSIST_ONLINE_FOLDER
+  ASSIST_ONLINE_FOLDER=$(mktemp -d)
+  mono stubs/OnlineServer/bin/Debug/net48/OnlineServer.exe "$port" "$ASSIST_ONLINE_FOLDER" >/dev/null &
+  STARTED_PIDS+=($!)
+  until (echo >"/dev/tcp/127.0.0.1/$port") 2>/dev/null; do sleep 0.2; done
+  export ASSIST_SERVER_URL="http://127.0.0.1:$port/Api/"
+  export ASSIST_ORDERS_URL="http://127.0.0.1:$port/api/helpers/getCompOrders.php"
+  echo "Online stand-in on 127.0.0.1:$port; OTPs it sends: $ASSIST_ONLINE_FOLDER/outbox.txt"
 }
 
 start_display() {
