@@ -213,6 +213,8 @@ Public Class FrmAssist
             MenuItem4.Text = "Enter Interval In " & IntervalMin & " Minutes"
             ' The raw InputBox text is stored and parsed as minutes on the next start.
             IO.File.WriteAllText(Application.StartupPath & "\EnableInterval.txt", IntervalMin)
+            IntervalMinutes = IntervalMin
+            Timer1.Interval = IntervalMinutes * 60 * 1000
             NotifyIcon1.BalloonTipText = "EnAbled Interval"
             Timer1.Enabled = True
             Timer1.Start()
@@ -227,8 +229,9 @@ Public Class FrmAssist
         frmObj.txt_server_name.Text = deserializedAssistDetails.servername.ToString
         frmObj.txt_db_name.Text = deserializedAssistDetails.dbname.ToString
         frmObj.txt_user_name.Text = deserializedAssistDetails.username.ToString
-        ' The box receives the password as stored in Assistant.Json, not the decrypted value.
-        frmObj.txt_password.Text = deserializedAssistDetails.password.ToString
+        frmObj.txt_port.Text = deserializedAssistDetails.port
+        ' The box receives the password in use, decrypted at start, so Save encrypts it once.
+        frmObj.txt_password.Text = pass
         frmObj.ShowDialog()
     End Sub
 

@@ -10,13 +10,14 @@ Public Class frmMain
         Dim y As Integer = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
         Me.Location = New Point(x, y)
 
-        txt_server_name.Text = "localhost"
-        txt_user_name.Text = "root"
+        ' Defaults for a first run; Settings fills the boxes before the form loads.
+        If txt_server_name.Text = "" Then txt_server_name.Text = "localhost"
+        If txt_user_name.Text = "" Then txt_user_name.Text = "root"
         ' The default database name is "sas" followed by the value GetFinancialYear returns for
         ' today.
-        txt_db_name.Text = "sas" + GetFinancialYear(Today)
+        If txt_db_name.Text = "" Then txt_db_name.Text = "sas" + GetFinancialYear(Today)
 
-        ' On first run the folder is created and the method returns, so UserDetails.json is not
+        ' On first run the folder is created and the method returns, so UserDetails.Json is not
         ' read and section 2 stays disabled until the OTP is verified.
         If Not System.IO.Directory.Exists(Application.StartupPath & "/ApplicationData/") Then
             System.IO.Directory.CreateDirectory(Application.StartupPath & "/ApplicationData/")
@@ -25,8 +26,8 @@ Public Class frmMain
 
         ' Read User Details From Json file
 
-        Dim filePath As String = Path.Combine(Application.StartupPath, "ApplicationData", "UserDetails.json")
-        ' A saved UserDetails.json counts as a validated user: the OTP section is locked and the
+        Dim filePath As String = Path.Combine(Application.StartupPath, "ApplicationData", "UserDetails.Json")
+        ' A saved UserDetails.Json counts as a validated user: the OTP section is locked and the
         ' server section opened without contacting the online service.
         If File.Exists(filePath) Then
             Dim json As String = File.ReadAllText(filePath)
@@ -42,7 +43,7 @@ Public Class frmMain
 
             GroupBox3.Enabled = False
             GroupBox2.Enabled = True
-            Label1.Text = "Welcome Back " + CompName + " (UserDetails.json Avaliable User Validated.)"
+            Label1.Text = "Welcome Back " + CompName + " (UserDetails.Json Avaliable User Validated.)"
         End If
 
 
@@ -180,6 +181,12 @@ Public Class frmMain
 
             Dim json As String = JsonConvert.SerializeObject(deserializedAssistDetails, Formatting.Indented)
             File.WriteAllText(Application.StartupPath + "/ApplicationData//Assistant.Json", json)
+            ' The sync below reads the connection in use, so it takes the values just saved.
+            server = txt_server_name.Text
+            port = txt_port.Text
+            dbname = txt_db_name.Text
+            user = txt_user_name.Text
+            pass = txt_password.Text
             MsgBox("Record Save Sucessfully..", MsgBoxStyle.Information)
             Me.Refresh()
             ' The sync window opens modally, so this form waits until the sync window closes.
@@ -207,8 +214,6 @@ Public Class frmMain
                 Status = company.status
                 ExpiryDate = company.expirydate
 
-                ' This writes UserDetails.Json while the load handler reads UserDetails.json.
-                ' Windows file names ignore case, so both refer to the same file.
                 File.WriteAllText(Application.StartupPath + "/ApplicationData//UserDetails.Json", JsonConvert.SerializeObject(response.data.company, Formatting.Indented))
                 Me.Refresh()
 

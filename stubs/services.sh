@@ -7,6 +7,8 @@
 #   (ASSIST_ONLINE_FOLDER), with ASSIST_SERVER_URL and ASSIST_ORDERS_URL pointing the program
 #   at it.
 # - With no DISPLAY: Xvfb and trayer, a system tray for the NotifyIcon.
+# - The per-user Run key, which Windows always has and Mono's registry lacks, for "Run At
+#   Windows Startup".
 STARTED_PIDS=()
 STARTED_MARIADB=
 stop_started() {
@@ -24,6 +26,8 @@ financial_year() {
 CURRENT_YEAR=$(financial_year today)
 LAST_YEAR=$(financial_year "1 year ago")
 export ASSIST_DB_USER=assist ASSIST_DB_PASS=assist123
+
+mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
 
 start_mariadb() {
   if ! mysqladmin ping >/dev/null 2>&1; then

@@ -98,6 +98,7 @@ Public MustInherit Class ProgramTest
             form.Close()
         Next
         ServerUrl = OnlineServer
+        File.Delete(Path.Combine(Application.StartupPath, "EnableInterval.txt"))
         If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
     End Sub
 End Class

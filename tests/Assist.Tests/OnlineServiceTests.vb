@@ -62,14 +62,17 @@ Public Class OnlineServiceTests
 
     <Fact>
     Public Sub OrdersGridHoldsTheCompanysOrdersOfTheDateRangeByDate()
-        Dim form As Online_Data_Import_Export = Open(New Online_Data_Import_Export())
-        form.txt_dt_from.Text = New Date(2026, 9, 1).ToString("dd/MM/yyyy")
-        form.txt_dt_to.Text = New Date(2026, 10, 31).ToString("dd/MM/yyyy")
-        form.btn_get_data_from_online.PerformClick()
-        Dim grid = form.DataGridView1
-        Assert.Equal("Select", grid.Columns(0).Name)
-        Assert.Equal({"SO-102", "SO-101"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Ord No").Value))
-        Assert.Equal(12835.2D, grid.Rows(0).Cells("TotAmount").Value)
+        Using dialogs As New Dialogs()
+            Dim form As Online_Data_Import_Export = Open(New Online_Data_Import_Export())
+            form.txt_dt_from.Text = New Date(2026, 9, 1).ToString("dd/MM/yyyy")
+            form.txt_dt_to.Text = New Date(2026, 10, 31).ToString("dd/MM/yyyy")
+            form.btn_get_data_from_online.PerformClick()
+            Assert.Empty(dialogs.Messages)
+            Dim grid = form.DataGridView1
+            Assert.Equal("Select", grid.Columns(0).Name)
+            Assert.Equal({"SO-102", "SO-101"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Ord No").Value))
+            Assert.Equal(12835.2D, grid.Rows(0).Cells("TotAmount").Value)
+        End Using
     End Sub
 
     <Fact>

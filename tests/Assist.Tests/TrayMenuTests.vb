@@ -1,0 +1,100 @@
+Imports Microsoft.Win32
+Imports System.Reflection
+
+''' <summary>The tray menu's own jobs, clicked on the tray form as the program builds it.</summary>
+Public Class TrayMenuTests
+    Inherits ProgramTest
+
+    Private Shared Function SavedSettings() As AssistHelp
+        Return New AssistHelp With {.runatstartup = False, .gst = "24AAACS1234F1Z5", .mono = "9876543210", .port = "3306",
+            .servername = "127.0.0.1", .dbname = "sas" & LastYear, .username = DbUser, .password = CryptoHelper.Encrypt(DbPass)}
+    End Function
+
+    <Fact>
+    Public Sub CreateShortcutWritesTheShortcutOnTheDesktop()
+        Dim shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "EvraroOnlineSync.lnk")
+        File.Delete(shortcut)
+        Using dialogs As New Dialogs(), tray As New FrmAssist()
+            tray.MenuItem3.PerformClick()
+            Assert.Empty(dialogs.Messages)
+        End Using
+        Assert.Equal({"TargetPath=" & Application.StartupPath & "\AppAssist.exe", "WorkingDirectory=" & Application.StartupPath,
+                      "WindowStyle=1", "Description=Evraro online Sync Data To Server"}, File.ReadAllLines(shortcut))
+        File.Delete(shortcut)
+    End Sub
+
+    <Fact>
+    Public Sub RunAtStartupSetsAndRemovesTheRunValueAndSavesTheChoice()
+        deserializedAssistDetails = SavedSettings()
+        Dim assistant = Path.Combine(DataFolder, "Assistant.Json")
+        Using tray As New FrmAssist(), run = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+            tray.MenuItem5.PerformClick()
+            Assert.Equal(Application.ExecutablePath, run.GetValue("Online Assistant Evraro"))
+            Assert.True(serializer.Deserialize(Of AssistHelp)(File.ReadAllText(assistant)).runatstartup)
+
+            tray.MenuItem5.PerformClick()
+            Assert.Null(run.GetValue("Online Assistant Evraro"))
+            Dim saved = serializer.Deserialize(Of AssistHelp)(File.ReadAllText(assistant))
+            Assert.False(saved.runatstartup)
+            Assert.Equal("sas" & LastYear, saved.dbname)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IntervalFromTheMenuReachesTheTimerAndItsTickSyncs()
+        Using dialogs As New Dialogs(Sub(form)
+                                         form.Controls.OfType(Of TextBox)().Single().Text = "2"
+                                         form.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                     End Sub),
+              tray As New FrmAssist()
+            tray.MenuItem4.PerformClick()
+            Assert.Equal("2", File.ReadAllText(Path.Combine(Application.StartupPath, "EnableInterval.txt")))
+            Assert.Equal(2 * 60 * 1000, tray.Timer1.Interval)
+            Assert.True(tray.Timer1.Enabled)
+            tray.Timer1.Stop()
+
+            GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tray.Timer1, {EventArgs.Empty})
+            Assert.Equal(3, Lines(allSucess).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SettingsShowsTheSavedSettingsAndUnlocksSection2()
+        deserializedAssistDetails = SavedSettings()
+        File.WriteAllText(Path.Combine(DataFolder, "UserDetails.Json"), "{""sasid"":""SAS1001"",""company_name"":""Shree Ganesh Traders"",""gstin"":""24AAACS1234F1Z5"",""mobile"":""9876543210"",""email"":""accounts@ganesh.example"",""status"":""Active"",""expirydate"":""31/03/2027"",""user_limit"":3}")
+        Dim shown As String() = Nothing
+        Dim unlocked As Boolean
+        Using dialogs As New Dialogs(Sub(form)
+                                         Dim settings = DirectCast(form, frmMain)
+                                         shown = {settings.txt_server_name.Text, settings.txt_port.Text, settings.txt_db_name.Text, settings.txt_user_name.Text, settings.txt_password.Text}
+                                         unlocked = settings.GroupBox2.Enabled
+                                         form.Close()
+                                     End Sub),
+              tray As New FrmAssist()
+            tray.MenuItem6.PerformClick()
+        End Using
+        Assert.Equal({"127.0.0.1", "3306", "sas" & LastYear, DbUser, DbPass}, shown)
+        Assert.True(unlocked)
+    End Sub
+
+    <Fact>
+    Public Sub SyncAfterSaveUsesTheSavedConnection()
+        server = Nothing
+        port = Nothing
+        dbname = Nothing
+        user = Nothing
+        pass = Nothing
+        Using dialogs As New Dialogs()
+            Dim form As frmMain = Open(New frmMain())
+            form.GroupBox2.Enabled = True
+            form.txt_gst.Text = "24AAACS1234F1Z5"
+            form.txt_mono.Text = "9876543210"
+            form.txt_port.Text = "3306"
+            form.txt_user_name.Text = DbUser
+            form.txt_password.Text = DbPass
+            form.Button2.PerformClick()
+        End Using
+        Assert.Equal("", allError)
+        Assert.Equal(3, Lines(allSucess).Length)
+    End Sub
+End Class
