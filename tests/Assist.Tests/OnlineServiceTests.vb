@@ -60,13 +60,18 @@ Public Class OnlineServiceTests
         Assert.Equal({"Cotton Fabric", "Polyester Yarn"}, saved.Rows.Cast(Of DataRow).Select(Function(r) r("itemname")))
     End Sub
 
+    Private Function OrdersOf(fromDate As Date, toDate As Date) As Online_Data_Import_Export
+        Dim form As Online_Data_Import_Export = Open(New Online_Data_Import_Export())
+        form.txt_dt_from.Text = fromDate.ToString("dd/MM/yyyy")
+        form.txt_dt_to.Text = toDate.ToString("dd/MM/yyyy")
+        form.btn_get_data_from_online.PerformClick()
+        Return form
+    End Function
+
     <Fact>
     Public Sub OrdersGridHoldsTheCompanysOrdersOfTheDateRangeByDate()
         Using dialogs As New Dialogs()
-            Dim form As Online_Data_Import_Export = Open(New Online_Data_Import_Export())
-            form.txt_dt_from.Text = New Date(2026, 9, 1).ToString("dd/MM/yyyy")
-            form.txt_dt_to.Text = New Date(2026, 10, 31).ToString("dd/MM/yyyy")
-            form.btn_get_data_from_online.PerformClick()
+            Dim form = OrdersOf(New Date(2026, 9, 1), New Date(2026, 10, 31))
             Assert.Empty(dialogs.Messages)
             Dim grid = form.DataGridView1
             Assert.Equal("Select", grid.Columns(0).Name)
@@ -78,10 +83,7 @@ Public Class OnlineServiceTests
     <Fact>
     Public Sub OrdersWithBillsChosenKeepTheGridAndShowTheError()
         Using dialogs As New Dialogs()
-            Dim form As Online_Data_Import_Export = Open(New Online_Data_Import_Export())
-            form.txt_dt_from.Text = New Date(2026, 4, 1).ToString("dd/MM/yyyy")
-            form.txt_dt_to.Text = New Date(2027, 3, 31).ToString("dd/MM/yyyy")
-            form.btn_get_data_from_online.PerformClick()
+            Dim form = OrdersOf(New Date(2026, 4, 1), New Date(2027, 3, 31))
             form.RdoBills.Checked = True
             form.btn_get_data_from_online.PerformClick()
             Assert.Single(dialogs.Messages)
