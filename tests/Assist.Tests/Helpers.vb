@@ -80,6 +80,11 @@ Public MustInherit Class ProgramTest
         ServerUrl = "http://127.0.0.1:9/Api/"
     End Sub
 
+    '''<summary>Writes UserDetails.Json as a verified OTP leaves it.</summary>
+    Protected Shared Sub SaveUserDetails()
+        File.WriteAllText(Path.Combine(DataFolder, "UserDetails.Json"), "{""sasid"":""SAS1001"",""company_name"":""Shree Ganesh Traders"",""gstin"":""24AAACS1234F1Z5"",""mobile"":""9876543210"",""email"":""accounts@ganesh.example"",""status"":""Active"",""expirydate"":""31/03/2027"",""user_limit"":3}")
+    End Sub
+
     Protected Shared Sub RunSql(sql As String)
         Using con As New MySqlConnection($"server=localhost;user id={DbUser};password={DbPass}")
             con.Open()

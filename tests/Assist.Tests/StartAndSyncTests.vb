@@ -38,7 +38,7 @@ Public Class StartAndSyncTests
         End Using
         Dim saved = New JavaScriptSerializer().Deserialize(Of AssistHelp)(File.ReadAllText(Path.Combine(DataFolder, "Assistant.Json")))
         Assert.NotEqual(DbPass, saved.password)
-        File.WriteAllText(Path.Combine(DataFolder, "UserDetails.Json"), "{""sasid"":""SAS1001"",""company_name"":""Shree Ganesh Traders"",""gstin"":""24AAACS1234F1Z5"",""mobile"":""9876543210"",""email"":""accounts@ganesh.example"",""status"":""Active"",""expirydate"":""31/03/2027"",""user_limit"":3}")
+        SaveUserDetails()
         pass = Nothing
         Using dialogs As New Dialogs(Sub(form) form.Close())
             Open(New FrmAssist())

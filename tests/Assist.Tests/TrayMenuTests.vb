@@ -61,7 +61,7 @@ Public Class TrayMenuTests
     <Fact>
     Public Sub SettingsShowsTheSavedSettingsAndUnlocksSection2()
         deserializedAssistDetails = SavedSettings()
-        File.WriteAllText(Path.Combine(DataFolder, "UserDetails.Json"), "{""sasid"":""SAS1001"",""company_name"":""Shree Ganesh Traders"",""gstin"":""24AAACS1234F1Z5"",""mobile"":""9876543210"",""email"":""accounts@ganesh.example"",""status"":""Active"",""expirydate"":""31/03/2027"",""user_limit"":3}")
+        SaveUserDetails()
         Dim shown As String() = Nothing
         Dim unlocked As Boolean
         Using dialogs As New Dialogs(Sub(form)
