@@ -213,8 +213,14 @@ Public Class FrmAssist
             MenuItem4.Text = "Enter Interval In " & IntervalMin & " Minutes"
             ' The raw InputBox text is stored and parsed as minutes on the next start.
             IO.File.WriteAllText(Application.StartupPath & "\EnableInterval.txt", IntervalMin)
-            IntervalMinutes = IntervalMin
-            Timer1.Interval = IntervalMinutes * 60 * 1000
+            If Int32.TryParse(IntervalMin, IntervalMinutes) Then
+                IntervalMinutes = IntervalMin
+            End If
+            Try
+                Timer1.Interval = IntervalMinutes * 60 * 1000
+            Catch ex As Exception
+                Timer1.Interval = 10800000
+            End Try
             NotifyIcon1.BalloonTipText = "EnAbled Interval"
             Timer1.Enabled = True
             Timer1.Start()

@@ -42,11 +42,18 @@ Public Class TrayMenuTests
 
     <Fact>
     Public Sub IntervalFromTheMenuReachesTheTimerAndItsTickSyncs()
+        Dim typed As String = Nothing
         Using dialogs As New Dialogs(Sub(form)
-                                         form.Controls.OfType(Of TextBox)().Single().Text = "2"
-                                         form.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                         If typed IsNot Nothing Then form.Controls.OfType(Of TextBox)().Single().Text = typed
+                                         form.Controls.OfType(Of Button)().First(Function(b) b.Text = If(typed Is Nothing, "Cancel", "OK")).PerformClick()
                                      End Sub),
               tray As New FrmAssist()
+            tray.MenuItem4.PerformClick()
+            Assert.Equal(10800000, tray.Timer1.Interval)
+            Assert.True(tray.Timer1.Enabled)
+
+            tray.MenuItem4.PerformClick()
+            typed = "2"
             tray.MenuItem4.PerformClick()
             Assert.Equal("2", File.ReadAllText(Path.Combine(Application.StartupPath, "EnableInterval.txt")))
             Assert.Equal(2 * 60 * 1000, tray.Timer1.Interval)
