@@ -92,7 +92,7 @@ Public Class frmMain
 
     Private Sub btn_chk_online_server_Click(sender As Object, e As EventArgs) Handles btn_chk_online_server.Click
         ' The inputs are locked before the request so the GSTIN and mobile cannot change between
-        ' sending the OTP and verifying it. They are unlocked again only when sending fails.
+        ' sending the OTP and verifying it. They are unlocked again when sending fails or a box is empty.
         txt_gst.Enabled = False
         txt_mono.Enabled = False
         btn_chk_online_server.Enabled = False
@@ -102,7 +102,7 @@ Public Class frmMain
             If response.status = False Then
                 txt_gst.Enabled = True
                 txt_mono.Enabled = True
-                MsgBox("Problem In Sending OTP.." + vbNewLine + "Kindly Check Register Mobile No Or Gstin" + vbNewLine + response.ToString)
+                MsgBox("Problem In Sending OTP.." + vbNewLine + "Kindly Check Register Mobile No Or Gstin" + vbNewLine + response.message)
                 Label1.Text = "Problem In Sending OTP.."
                 btn_chk_online_server.Enabled = True
             Else
@@ -113,6 +113,8 @@ Public Class frmMain
             End If
         Else
             MsgBox("Gstin / Mobile No / Password Mandatory Fields.")
+            txt_gst.Enabled = True
+            txt_mono.Enabled = True
             btn_chk_online_server.Enabled = True
         End If
     End Sub

@@ -40,12 +40,14 @@ Public Class OnlineServiceTests
             Dim form = Registration("24AAACS1234F1Z5", "9000000000")
             form.btn_chk_online_server.PerformClick()
             Assert.StartsWith("Problem In Sending OTP..", dialogs.Messages.Last())
+            Assert.EndsWith("GSTIN and mobile are not registered", dialogs.Messages.Last())
             Assert.True(form.txt_gst.Enabled AndAlso form.txt_mono.Enabled AndAlso form.btn_chk_online_server.Enabled)
             Assert.False(form.txtpass.Visible)
 
             form.txt_mono.Text = ""
             form.btn_chk_online_server.PerformClick()
             Assert.Equal("Gstin / Mobile No / Password Mandatory Fields.", dialogs.Messages.Last())
+            Assert.True(form.txt_gst.Enabled AndAlso form.txt_mono.Enabled)
         End Using
     End Sub
 
