@@ -44,6 +44,7 @@ Public Class FrmAssist
             ' Handle the case where the application is already running
             NotifyIcon1.Visible = False
             Application.ExitThread()
+            Exit Sub
         End If
 
         Try
@@ -169,7 +170,9 @@ Public Class FrmAssist
                 Timer1.Enabled = True
                 Timer1.Start()
             Catch ex As Exception
-                ' 10,800,000 ms is 180 minutes, the same as the default.
+                ' 10,800,000 ms is 180 minutes, the same as the default, which IntervalMinutes
+                ' takes again so that the tick check matches.
+                IntervalMinutes = "180"
                 Timer1.Interval = 10800000
                 Timer1.Enabled = True
                 Timer1.Start()
@@ -219,6 +222,7 @@ Public Class FrmAssist
             Try
                 Timer1.Interval = IntervalMinutes * 60 * 1000
             Catch ex As Exception
+                IntervalMinutes = "180"
                 Timer1.Interval = 10800000
             End Try
             NotifyIcon1.BalloonTipText = "EnAbled Interval"

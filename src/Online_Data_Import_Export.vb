@@ -18,7 +18,7 @@ Public Class Online_Data_Import_Export
         ComboType.Items.Add("Sales Order")
 
         'Loading the default dates into the date TextBoxes
-        dates = GetFinancialDatesLocal(Today())
+        dates = GetFinancialDatesLocal(Today.ToString("dd/MM/yyyy"))
         txt_dt_from.Text = dates.Item1
         txt_dt_to.Text = DateTime.Parse(Now).ToString("dd/MM/yyyy")
         ' The dates must already be loaded, because this raises the radio handler, which reads
@@ -52,12 +52,12 @@ Public Class Online_Data_Import_Export
                 Dim request As HttpWebRequest = WebRequest.Create(If(Environment.GetEnvironmentVariable("ASSIST_ORDERS_URL"), "https://apps.orders-service.example/api/helpers/getCompOrders.php"))
                 request.Method = "POST"
                 request.ContentType = "application/json"
-                ' Parsing uses the current culture. With Bills selected both boxes are empty, so
-                ' this throws and nothing is requested.
-                Dim dt_fm As DateTime = DateTime.Parse(txt_dt_from.Text)
-                Dim dt_t As DateTime = DateTime.Parse(txt_dt_to.Text)
-                ' Dates are sent as yyyy-MM-dd, so 05/04/2024 typed under a day-first culture goes
-                ' out as 2024-04-05.
+                ' The boxes are read day first, with the current culture's date separator that
+                ' their mask shows. With Bills selected both boxes are empty, so this throws and
+                ' nothing is requested.
+                Dim dt_fm As DateTime = DateTime.ParseExact(txt_dt_from.Text, "dd/MM/yyyy", Nothing)
+                Dim dt_t As DateTime = DateTime.ParseExact(txt_dt_to.Text, "dd/MM/yyyy", Nothing)
+                ' Dates are sent as yyyy-MM-dd, so 05/04/2024 typed goes out as 2024-04-05.
                 Dim data As String = "{""sasid"":""" & SasId.ToString() & """,""token"":""YOUR_API_TOKEN"", ""fromdate"":""" & dt_fm.ToString("yyyy-MM-dd") & """, ""todate"":""" & dt_t.ToString("yyyy-MM-dd") & """  }"
                 ' Convert the data to a byte array
                 Dim bytes As Byte() = Encoding.UTF8.GetBytes(data)

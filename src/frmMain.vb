@@ -6,8 +6,8 @@ Public Class frmMain
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This places the form in the bottom-right corner of the primary screen's working area,
         ' which keeps it clear of the taskbar.
-        Dim x As Integer = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
-        Dim y As Integer = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        Dim x As Integer = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
+        Dim y As Integer = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
         Me.Location = New Point(x, y)
 
         ' Defaults for a first run; Settings fills the boxes before the form loads.
@@ -15,7 +15,7 @@ Public Class frmMain
         If txt_user_name.Text = "" Then txt_user_name.Text = "root"
         ' The default database name is "sas" followed by the value GetFinancialYear returns for
         ' today.
-        If txt_db_name.Text = "" Then txt_db_name.Text = "sas" + GetFinancialYear(Today)
+        If txt_db_name.Text = "" Then txt_db_name.Text = "sas" + GetFinancialYear(Today.ToString("dd/MM/yyyy"))
 
         ' On first run the folder is created and the method returns, so UserDetails.Json is not
         ' read and section 2 stays disabled until the OTP is verified.
@@ -72,7 +72,7 @@ Public Class frmMain
                             Dim portPair() As String = line.Split("="c)
                             Dim portnumber As String = portPair(1).Trim()
                             Dim port As Integer = Main_Module.port
-                            Integer.TryParse(portnumber, port)
+                            If Not Integer.TryParse(portnumber, port) Then port = Main_Module.port
                             Main_Module.port = port
                             Me.txt_port.Text = Main_Module.port.ToString()
                             ' Returning here still disposes the reader, because the exit leaves
