@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Reflection
 Imports MySql.Data.MySqlClient
 
@@ -49,6 +50,7 @@ Public MustInherit Class ProgramTest
     Protected Shared ReadOnly CurrentYear As String = GetFinancialYear(Today)
     Protected Shared ReadOnly LastYear As String = GetFinancialYear(Today.AddYears(-1))
     Private ReadOnly OnlineServer As String = ServerUrl
+    Private ReadOnly Culture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly ShownForms As New List(Of Form)
 
     Protected Sub New()
@@ -80,6 +82,11 @@ Public MustInherit Class ProgramTest
         ServerUrl = "http://127.0.0.1:9/Api/"
     End Sub
 
+    '''<summary>Runs the rest of the test as on a machine whose dates are month first.</summary>
+    Protected Shared Sub MonthFirstCulture()
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+    End Sub
+
     '''<summary>Writes UserDetails.Json as a verified OTP leaves it.</summary>
     Protected Shared Sub SaveUserDetails()
         File.WriteAllText(Path.Combine(DataFolder, "UserDetails.Json"), "{""sasid"":""SAS1001"",""company_name"":""Shree Ganesh Traders"",""gstin"":""24AAACS1234F1Z5"",""mobile"":""9876543210"",""email"":""accounts@ganesh.example"",""status"":""Active"",""expirydate"":""31/03/2027"",""user_limit"":3}")
@@ -102,7 +109,11 @@ Public MustInherit Class ProgramTest
             Application.DoEvents()
             form.Close()
         Next
+        ' What the closed forms left in the queue is handled now: under Mono, after the tray form
+        ' closes, it would end the next test's first dialog at once.
+        Application.DoEvents()
         ServerUrl = OnlineServer
+        Threading.Thread.CurrentThread.CurrentCulture = Culture
         File.Delete(Path.Combine(Application.StartupPath, "EnableInterval.txt"))
         If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
     End Sub

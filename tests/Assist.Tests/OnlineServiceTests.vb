@@ -79,6 +79,11 @@ Public Class OnlineServiceTests
             Assert.Equal("Select", grid.Columns(0).Name)
             Assert.Equal({"SO-102", "SO-101"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Ord No").Value))
             Assert.Equal(12835.2D, grid.Rows(0).Cells("TotAmount").Value)
+
+            MonthFirstCulture()
+            grid = OrdersOf(New Date(2026, 9, 1), New Date(2026, 10, 31)).DataGridView1
+            Assert.Empty(dialogs.Messages)
+            Assert.Equal({"SO-102", "SO-101"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Ord No").Value))
         End Using
     End Sub
 

@@ -55,6 +55,16 @@ Public Class StartAndSyncTests
         Assert.Equal("20232024", GetFinancialYear("10/02/2024"))
         Assert.Equal(Tuple.Create("2023-04-01", "2024-03-31"), GetFinancialDates("15/02/2024 10:30"))
         Assert.Equal("sas" & GetFinancialYear(Today), Open(New frmMain()).txt_db_name.Text)
+
+        MonthFirstCulture()
+        Assert.Equal("sas" & CurrentYear, Open(New frmMain()).txt_db_name.Text)
+        OnlineServerDown()
+        For Each syncYear In {"", "1"}
+            Using sync As New FormSync(True, syncYear)
+                sync.ShowDialog()
+            End Using
+        Next
+        Assert.Equal({CurrentYear, LastYear}, {Current_Financeial_Year, Last_Financeial_Year})
     End Sub
 
     <Fact>

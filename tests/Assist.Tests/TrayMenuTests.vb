@@ -10,6 +10,10 @@ Public Class TrayMenuTests
             .servername = "127.0.0.1", .dbname = "sas" & LastYear, .username = DbUser, .password = CryptoHelper.Encrypt(DbPass)}
     End Function
 
+    Private Shared Sub Tick(tray As FrmAssist)
+        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tray.Timer1, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub CreateShortcutWritesTheShortcutOnTheDesktop()
         Dim shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "EvraroOnlineSync.lnk")
@@ -51,6 +55,8 @@ Public Class TrayMenuTests
             tray.MenuItem4.PerformClick()
             Assert.Equal(10800000, tray.Timer1.Interval)
             Assert.True(tray.Timer1.Enabled)
+            Tick(tray)
+            Assert.Equal(3, Lines(allSucess).Length)
 
             tray.MenuItem4.PerformClick()
             typed = "2"
@@ -60,9 +66,27 @@ Public Class TrayMenuTests
             Assert.True(tray.Timer1.Enabled)
             tray.Timer1.Stop()
 
-            GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tray.Timer1, {EventArgs.Empty})
-            Assert.Equal(3, Lines(allSucess).Length)
+            Tick(tray)
+            Assert.Equal(6, Lines(allSucess).Length)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub IntervalFileWithoutAMinuteCountSyncsEvery180Minutes()
+        Dim settings = SavedSettings()
+        settings.dbname = "sas" & CurrentYear
+        File.WriteAllText(Path.Combine(DataFolder, "Assistant.Json"), serializer.Serialize(settings))
+        SaveUserDetails()
+        File.WriteAllText(Path.Combine(Application.StartupPath, "EnableInterval.txt"), "")
+        Dim tray As FrmAssist
+        Using dialogs As New Dialogs(Sub(form) form.Close())
+            tray = Open(New FrmAssist())
+        End Using
+        tray.Timer1.Stop()
+        allSucess = ""
+        Tick(tray)
+        Assert.Equal(10800000, tray.Timer1.Interval)
+        Assert.Equal(3, Lines(allSucess).Length)
     End Sub
 
     <Fact>
