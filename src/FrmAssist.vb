@@ -36,7 +36,7 @@ Public Class FrmAssist
     ' The form load event handler
     Private Sub FrmAssist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Set the menu item text to the application's executable path
-        MenuItem9.Text = Application.ExecutablePath
+        helpMenuItem.Text = Application.ExecutablePath
         ' Set the form visibility to false
         Me.Visible = False
 
@@ -85,7 +85,7 @@ Public Class FrmAssist
             deserializedAssistDetails = serializer.Deserialize(Of AssistHelp)(sText)
             If deserializedAssistDetails.runatstartup = True Then
                 ' Display UI content based on assistant properties
-                MenuItem5.Checked = True
+                runAtStartupMenuItem.Checked = True
             End If
             'For Import/Export Licence Data to Server From Local Database
             server = deserializedAssistDetails.servername
@@ -99,20 +99,20 @@ Public Class FrmAssist
             ' Assistant.Json wins.
             Gstin = deserializedAssistDetails.gst
             mono = deserializedAssistDetails.mono
-            cms.Items.Add(MenuItem0)
-            cms.Items.Add(MenuItem1)
-            cms.Items.Add(MenuItem2)
-            cms.Items.Add(MenuItem3)
-            cms.Items.Add(MenuItem4)
-            cms.Items.Add(MenuItem5)
-            cms.Items.Add(MenuItem6)
-            cms.Items.Add(MenuItem7)
-            cms.Items.Add(MenuItem8)
-            cms.Items.Add(MenuItem9)
-            cms.Items.Add(MenuItem10)
-            cms.Items.Add(MenuItem11)
+            cms.Items.Add(openApplicationMenuItem)
+            cms.Items.Add(syncCurrentYearMenuItem)
+            cms.Items.Add(syncLastYearMenuItem)
+            cms.Items.Add(createShortcutMenuItem)
+            cms.Items.Add(enableIntervalMenuItem)
+            cms.Items.Add(runAtStartupMenuItem)
+            cms.Items.Add(settingsMenuItem)
+            cms.Items.Add(successDetailsMenuItem)
+            cms.Items.Add(errorDetailsMenuItem)
+            cms.Items.Add(helpMenuItem)
+            cms.Items.Add(downloadApplicationMenuItem)
+            cms.Items.Add(salesOrdersMenuItem)
             cms.Items.Add(exitMenuItem)
-            MenuItem3.Font = New Font(MenuItem1.Font, FontStyle.Bold)
+            createShortcutMenuItem.Font = New Font(syncCurrentYearMenuItem.Font, FontStyle.Bold)
             NotifyIcon1.ContextMenuStrip = cms
             NotifyIcon1.Visible = True
             NotifyIcon1.BalloonTipIcon = ToolTipIcon.Info
@@ -146,17 +146,17 @@ Public Class FrmAssist
         ' the earlier read failed.
         If deserializedAssistDetails.runatstartup = True Then
             ' Display UI content based on assistant properties
-            MenuItem5.Checked = True
+            runAtStartupMenuItem.Checked = True
         End If
 
         Dim filePath As String = Application.StartupPath & "\EnableInterval.txt"
         ' The file's existence alone enables the interval; its text is only the minute count.
         If System.IO.File.Exists(filePath) = True Then
-            MenuItem4.Checked = True
+            enableIntervalMenuItem.Checked = True
             Dim TextFilePath As String = Application.StartupPath & "\EnableInterval.txt"
             If System.IO.File.Exists(TextFilePath) = True Then
                 Dim IntervalMin As String = System.IO.File.ReadAllText(Application.StartupPath & "\EnableInterval.txt").ToString
-                MenuItem4.Text = "Enter Interval In " & IntervalMin & " Minutes"
+                enableIntervalMenuItem.Text = "Enter Interval In " & IntervalMin & " Minutes"
                 ' IntervalMinutes is a String, so the parsed value is copied back as text; on a
                 ' failed parse that text becomes "0".
                 If Int32.TryParse(IntervalMin, IntervalMinutes) Then
@@ -189,7 +189,7 @@ Public Class FrmAssist
     ''' This uses late-bound WScript.Shell COM, and saving overwrites any shortcut already at that
     ''' path.
     ''' </summary>
-    Sub CreateShortcutInStartUp(Descrip As String)
+    Sub CreateShortcutOnDesktop(Descrip As String)
         Dim shell, desktopPath, link
         shell = CreateObject("WScript.Shell")
         desktopPath = shell.SpecialFolders("Desktop")
@@ -201,9 +201,9 @@ Public Class FrmAssist
         link.Description = "Evraro online Sync Data To Server"
         link.Save()
     End Sub
-    Private Sub enableMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem4.Click
-        If MenuItem4.Checked = True Then
-            MenuItem4.Checked = False
+    Private Sub enableIntervalMenuItem_Click(sender As Object, e As EventArgs) Handles enableIntervalMenuItem.Click
+        If enableIntervalMenuItem.Checked = True Then
+            enableIntervalMenuItem.Checked = False
             ' Removing the file keeps the interval off on the next start. File.Delete does not
             ' throw when the file is absent.
             IO.File.Delete(Application.StartupPath & "\EnableInterval.txt")
@@ -211,9 +211,9 @@ Public Class FrmAssist
             Timer1.Enabled = False
             Timer1.Stop()
         Else
-            MenuItem4.Checked = True
+            enableIntervalMenuItem.Checked = True
             Dim IntervalMin = InputBox("Enter Interval Minutes", "Enter Minutes", "180")
-            MenuItem4.Text = "Enter Interval In " & IntervalMin & " Minutes"
+            enableIntervalMenuItem.Text = "Enter Interval In " & IntervalMin & " Minutes"
             ' The raw InputBox text is stored and parsed as minutes on the next start.
             IO.File.WriteAllText(Application.StartupPath & "\EnableInterval.txt", IntervalMin)
             If Int32.TryParse(IntervalMin, IntervalMinutes) Then
@@ -232,7 +232,7 @@ Public Class FrmAssist
         NotifyIcon1.ShowBalloonTip(50)
     End Sub
 
-    Private Sub settingsMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem6.Click
+    Private Sub settingsMenuItem_Click(sender As Object, e As EventArgs) Handles settingsMenuItem.Click
         Dim frmObj As New frmMain()
         frmObj.txt_gst.Text = deserializedAssistDetails.gst.ToString
         frmObj.txt_mono.Text = deserializedAssistDetails.mono.ToString
@@ -245,11 +245,11 @@ Public Class FrmAssist
         frmObj.ShowDialog()
     End Sub
 
-    Private Sub runAtStartupMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem5.Click
+    Private Sub runAtStartupMenuItem_Click(sender As Object, e As EventArgs) Handles runAtStartupMenuItem.Click
         Dim regName As String = "Online Assistant Evraro"
         Dim regValue As String = Application.ExecutablePath
-        If MenuItem5.Checked = True Then
-            MenuItem5.Checked = False
+        If runAtStartupMenuItem.Checked = True Then
+            runAtStartupMenuItem.Checked = False
             ' This is the per-user Run key. DeleteValue with False does not throw when the value
             ' is absent.
             Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
@@ -259,7 +259,7 @@ Public Class FrmAssist
             deserializedAssistDetails.runatstartup = False
             NotifyIcon1.BalloonTipText = "DisAbled Run @ Startup"
         Else
-            MenuItem5.Checked = True
+            runAtStartupMenuItem.Checked = True
             Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
                 key.SetValue(regName, regValue)
             End Using
@@ -297,15 +297,15 @@ Public Class FrmAssist
 
     End Sub
 
-    Private Sub helpMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem9.Click
+    Private Sub helpMenuItem_Click(sender As Object, e As EventArgs) Handles helpMenuItem.Click
         Dim objStartInfo As System.Diagnostics.Process = Nothing
         ' Starting a folder path opens it in the shell, not a program.
         objStartInfo = Process.Start(Application.StartupPath)
     End Sub
 
-    Private Sub genEWBMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem3.Click
+    Private Sub createShortcutMenuItem_Click(sender As Object, e As EventArgs) Handles createShortcutMenuItem.Click
         Try
-            CreateShortcutInStartUp("Online Sync - Evraro")
+            CreateShortcutOnDesktop("Online Sync - Evraro")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -330,7 +330,7 @@ Public Class FrmAssist
         End Try
     End Sub
 
-    Private Sub SyncDetailsMenuItem_Click(sender As Object, e As EventArgs) Handles MenuItem8.Click
+    Private Sub errorDetailsMenuItem_Click(sender As Object, e As EventArgs) Handles errorDetailsMenuItem.Click
         ' allError stays empty unless a sync recorded an error.
         If allError = "" Then
             MsgBox("Sucessfully All Query Run." & vbNewLine & "No Error..!", MsgBoxStyle.Information)
@@ -346,31 +346,31 @@ Public Class FrmAssist
         frmObj.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles MenuItem7.Click
+    Private Sub successDetailsMenuItem_Click(sender As Object, e As EventArgs) Handles successDetailsMenuItem.Click
         MsgBox(allSucess.ToString)
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MenuItem2.Click
+    Private Sub syncLastYearMenuItem_Click(sender As Object, e As EventArgs) Handles syncLastYearMenuItem.Click
         Dim LastFrmObj As New FormSync(True, 1)
         LastFrmObj.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles MenuItem1.Click
+    Private Sub syncCurrentYearMenuItem_Click(sender As Object, e As EventArgs) Handles syncCurrentYearMenuItem.Click
         Dim LastFrmObj As New FormSync(True, "")
         LastFrmObj.ShowDialog()
     End Sub
 
-    Private Sub MenuItem0_Click(sender As Object, e As EventArgs) Handles MenuItem0.Click
+    Private Sub openApplicationMenuItem_Click(sender As Object, e As EventArgs) Handles openApplicationMenuItem.Click
         Dim NewFrom As New FormSync(False, "")
         NewFrom.ShowDialog()
     End Sub
 
-    Private Sub MenuItem10_Click(sender As Object, e As EventArgs) Handles MenuItem10.Click
+    Private Sub downloadApplicationMenuItem_Click(sender As Object, e As EventArgs) Handles downloadApplicationMenuItem.Click
         Dim frmObj As New Form_Qr()
         frmObj.ShowDialog()
     End Sub
 
-    Private Sub MenuItem11_Click(sender As Object, e As EventArgs) Handles MenuItem11.Click
+    Private Sub salesOrdersMenuItem_Click(sender As Object, e As EventArgs) Handles salesOrdersMenuItem.Click
         Dim ObjFormImportExport As New Online_Data_Import_Export
         ObjFormImportExport.ShowDialog()
     End Sub

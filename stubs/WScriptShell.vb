@@ -1,6 +1,6 @@
 ' Stand-in for the Windows Script Host's "WScript.Shell" COM object, which this machine does not
 ' have. Compiled into AppAssist, where CreateObject("WScript.Shell") finds it by its ProgId. Only
-' the members that FrmAssist.CreateShortcutInStartUp calls: the desktop folder, and a shortcut
+' the members that FrmAssist.CreateShortcutOnDesktop calls: the desktop folder, and a shortcut
 ' whose Save writes its four values, one name=value a line, at its path.
 Imports System.IO
 Imports System.Runtime.InteropServices

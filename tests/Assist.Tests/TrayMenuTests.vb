@@ -19,7 +19,7 @@ Public Class TrayMenuTests
         Dim shortcut = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "EvraroOnlineSync.lnk")
         File.Delete(shortcut)
         Using dialogs As New Dialogs(), tray As New FrmAssist()
-            tray.MenuItem3.PerformClick()
+            tray.createShortcutMenuItem.PerformClick()
             Assert.Empty(dialogs.Messages)
         End Using
         Assert.Equal({"TargetPath=" & Application.StartupPath & "\AppAssist.exe", "WorkingDirectory=" & Application.StartupPath,
@@ -32,11 +32,11 @@ Public Class TrayMenuTests
         deserializedAssistDetails = SavedSettings()
         Dim assistant = Path.Combine(DataFolder, "Assistant.Json")
         Using tray As New FrmAssist(), run = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            tray.MenuItem5.PerformClick()
+            tray.runAtStartupMenuItem.PerformClick()
             Assert.Equal(Application.ExecutablePath, run.GetValue("Online Assistant Evraro"))
             Assert.True(serializer.Deserialize(Of AssistHelp)(File.ReadAllText(assistant)).runatstartup)
 
-            tray.MenuItem5.PerformClick()
+            tray.runAtStartupMenuItem.PerformClick()
             Assert.Null(run.GetValue("Online Assistant Evraro"))
             Dim saved = serializer.Deserialize(Of AssistHelp)(File.ReadAllText(assistant))
             Assert.False(saved.runatstartup)
@@ -52,15 +52,15 @@ Public Class TrayMenuTests
                                          form.Controls.OfType(Of Button)().First(Function(b) b.Text = If(typed Is Nothing, "Cancel", "OK")).PerformClick()
                                      End Sub),
               tray As New FrmAssist()
-            tray.MenuItem4.PerformClick()
+            tray.enableIntervalMenuItem.PerformClick()
             Assert.Equal(10800000, tray.Timer1.Interval)
             Assert.True(tray.Timer1.Enabled)
             Tick(tray)
             Assert.Equal(3, Lines(allSucess).Length)
 
-            tray.MenuItem4.PerformClick()
+            tray.enableIntervalMenuItem.PerformClick()
             typed = "2"
-            tray.MenuItem4.PerformClick()
+            tray.enableIntervalMenuItem.PerformClick()
             Assert.Equal("2", File.ReadAllText(Path.Combine(Application.StartupPath, "EnableInterval.txt")))
             Assert.Equal(2 * 60 * 1000, tray.Timer1.Interval)
             Assert.True(tray.Timer1.Enabled)
@@ -102,7 +102,7 @@ Public Class TrayMenuTests
                                          form.Close()
                                      End Sub),
               tray As New FrmAssist()
-            tray.MenuItem6.PerformClick()
+            tray.settingsMenuItem.PerformClick()
         End Using
         Assert.Equal({"127.0.0.1", "3306", "sas" & LastYear, DbUser, DbPass}, shown)
         Assert.True(unlocked)
