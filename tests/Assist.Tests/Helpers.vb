@@ -109,9 +109,12 @@ Public MustInherit Class ProgramTest
             Application.DoEvents()
             form.Close()
         Next
-        ' What the closed forms left in the queue is handled now: under Mono, after the tray form
-        ' closes, it would end the next test's first dialog at once.
-        Application.DoEvents()
+        ' What the closed forms left in the queue, and the display's replies that come in a moment
+        ' later, are handled now: under Mono they would end the next test's first dialog at once.
+        For i As Integer = 1 To 5
+            Threading.Thread.Sleep(20)
+            Application.DoEvents()
+        Next
         ServerUrl = OnlineServer
         Threading.Thread.CurrentThread.CurrentCulture = Culture
         File.Delete(Path.Combine(Application.StartupPath, "EnableInterval.txt"))
