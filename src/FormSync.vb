@@ -35,12 +35,12 @@ Public Class FormSync
         Dim year As String
         Dim database As String
         If SyncYear = "1" Then
-            Last_Financeial_Year = GetFinancialYear(Today.AddYears(-1).ToString("dd/MM/yyyy"))
-            year = Last_Financeial_Year
+            Last_Financial_Year = GetFinancialYear(Today.AddYears(-1).ToString("dd/MM/yyyy"))
+            year = Last_Financial_Year
             database = "sas" & year
         Else
-            Current_Financeial_Year = GetFinancialYear(Today.ToString("dd/MM/yyyy"))
-            year = Current_Financeial_Year
+            Current_Financial_Year = GetFinancialYear(Today.ToString("dd/MM/yyyy"))
+            year = Current_Financial_Year
             database = dbname
         End If
 

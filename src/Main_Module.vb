@@ -38,8 +38,8 @@ Module Main_Module
     Public ServerUrl As String = If(Environment.GetEnvironmentVariable("ASSIST_SERVER_URL"), "https://apps.vendor.example/Api/")
     Public ServerUserDataUrl As String = "https://apps.vendor.example/Api/UserData/"
     Public Download_Url As String = "https://apps.vendor.example/download/"
-    Public Current_Financeial_Year As String = Nothing
-    Public Last_Financeial_Year As String = Nothing
+    Public Current_Financial_Year As String = Nothing
+    Public Last_Financial_Year As String = Nothing
     Public Main_Folder_Location As String = Nothing
     Public Zip_Location As String = Nothing
 
@@ -92,10 +92,10 @@ Module Main_Module
         Catch
             Try
                 Dim myPing As New System.Net.NetworkInformation.Ping()
-                Dim addresslist As [String] = "google.com"
+                Dim addresslist As String = "google.com"
                 Dim buffer As Byte() = New Byte(31) {}
                 Dim pingOptions As New System.Net.NetworkInformation.PingOptions()
-                Dim reply As System.Net.NetworkInformation.PingReply = myPing.[Send](addresslist, 1000, buffer, pingOptions)
+                Dim reply As System.Net.NetworkInformation.PingReply = myPing.Send(addresslist, 1000, buffer, pingOptions)
                 Return (reply.Status = System.Net.NetworkInformation.IPStatus.Success)
             Catch
                 Return False
@@ -111,10 +111,8 @@ Module Main_Module
         ' Determine financial start date
         Dim financialYearStart As New DateTime
         If docDate.Month >= 4 AndAlso docDate.Month <= 12 Then
-            String.Format("{0}-{1}", docDate.Year, docDate.Year + 1)
             financialYearStart = New DateTime(docDate.Year, 4, 1)
         Else
-            String.Format("{0}-{1}", docDate.Year - 1, docDate.Year)
             financialYearStart = New DateTime(docDate.Year - 1, 4, 1)
         End If
         Dim financialYearEnd As New DateTime(financialYearStart.Year + 1, 3, 31)

@@ -64,7 +64,7 @@ Public Class StartAndSyncTests
                 sync.ShowDialog()
             End Using
         Next
-        Assert.Equal({CurrentYear, LastYear}, {Current_Financeial_Year, Last_Financeial_Year})
+        Assert.Equal({CurrentYear, LastYear}, {Current_Financial_Year, Last_Financial_Year})
     End Sub
 
     <Fact>
@@ -84,7 +84,7 @@ Public Class StartAndSyncTests
         Using sync As New FormSync(True, 1)
             sync.ShowDialog()
         End Using
-        Assert.Equal(LastYear, Last_Financeial_Year)
+        Assert.Equal(LastYear, Last_Financial_Year)
         Dim errors = Lines(allError)
         Assert.Single(errors)
         Assert.StartsWith("sas" & LastYear & " : ", errors(0))
