@@ -20,7 +20,7 @@ Public Class Online_Data_Import_Export
         'Loading the default dates into the date TextBoxes
         dates = GetFinancialDatesLocal(Today.ToString("dd/MM/yyyy"))
         txt_dt_from.Text = dates.Item1
-        txt_dt_to.Text = DateTime.Parse(Now).ToString("dd/MM/yyyy")
+        txt_dt_to.Text = Now.ToString("dd/MM/yyyy")
         ' The dates must already be loaded, because this raises the radio handler, which reads
         ' dates.Item1.
         RdoDate.Checked = True
@@ -71,17 +71,17 @@ Public Class Online_Data_Import_Export
                     requestStream.Write(bytes, 0, bytes.Length)
                 End Using
                 Dim response As HttpWebResponse = request.GetResponse
-                Dim ReponseString As String
+                Dim responseString As String
                 Using responsereader As StreamReader = New StreamReader(response.GetResponseStream())
-                    ReponseString = responsereader.ReadToEnd
+                    responseString = responsereader.ReadToEnd
                 End Using
 
-                Dim prasedReponce As JObject = JObject.Parse(ReponseString)
+                Dim parsedResponse As JObject = JObject.Parse(responseString)
 
                 lbl_Status.BeginInvoke(Sub() lbl_Status.Text = "Crating DataTable..")
                 ' A missing "data" or "ordrers" key gives Nothing here and fails on the next
                 ' access, so the key must match the server response exactly.
-                Dim dataJson As JArray = prasedReponce("data")("ordrers")
+                Dim dataJson As JArray = parsedResponse("data")("ordrers")
                 ' Loop through the JSON result and add rows to the DataTable
                 For Each item As JObject In dataJson
                     Dim row As DataRow = datatable.NewRow()
@@ -158,7 +158,7 @@ Public Class Online_Data_Import_Export
             txt_dt_to.Mask = "##/##/####"
             'Loading the default dates into the date TextBoxes
             txt_dt_from.Text = dates.Item1
-            txt_dt_to.Text = DateTime.Parse(Now).ToString("dd/MM/yyyy")
+            txt_dt_to.Text = Now.ToString("dd/MM/yyyy")
         End If
 
     End Sub
@@ -197,7 +197,7 @@ Public Class Online_Data_Import_Export
         ElseIf e.KeyCode = Keys.F2 Then
             ' F2 key pressed, clear all row checkboxes
             RemoveCheckedRows()
-        ElseIf e.KeyValue = 27 Then
+        ElseIf e.KeyCode = Keys.Escape Then
             btn_get_data_from_online.Select()
         End If
     End Sub
