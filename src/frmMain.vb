@@ -31,15 +31,15 @@ Public Class frmMain
         ' server section opened without contacting the online service.
         If File.Exists(filePath) Then
             Dim json As String = File.ReadAllText(filePath)
-            Dim deserializedAssistDetails As CompanyInfo = JsonConvert.DeserializeObject(Of CompanyInfo)(json)
-            SasId = deserializedAssistDetails.sasid.ToString
-            CompName = deserializedAssistDetails.company_name
-            txt_gst.Text = deserializedAssistDetails.gstin
-            Gstin = deserializedAssistDetails.gstin
-            txt_mono.Text = deserializedAssistDetails.mobile
-            mono = deserializedAssistDetails.mobile
-            Status = deserializedAssistDetails.status
-            ExpiryDate = deserializedAssistDetails.expirydate
+            Dim userDetails As CompanyInfo = JsonConvert.DeserializeObject(Of CompanyInfo)(json)
+            SasId = userDetails.sasid.ToString
+            CompName = userDetails.company_name
+            txt_gst.Text = userDetails.gstin
+            Gstin = userDetails.gstin
+            txt_mono.Text = userDetails.mobile
+            mono = userDetails.mobile
+            Status = userDetails.status
+            ExpiryDate = userDetails.expirydate
 
             GroupBox3.Enabled = False
             GroupBox2.Enabled = True
@@ -160,7 +160,7 @@ Public Class frmMain
         ToolTip1.IsBalloon = True
         Me.ToolTip1.SetToolTip(Me.txtpass, "Click To Enter OTP Get From Mail")
     End Sub
-    Private Sub Button1_MouseHover(sender As Object, e As EventArgs) Handles Button2.MouseHover
+    Private Sub Button2_MouseHover(sender As Object, e As EventArgs) Handles Button2.MouseHover
         ToolTip1.IsBalloon = True
         Me.ToolTip1.SetToolTip(Me.Button2, "Click To Save Assistant.Json File ")
     End Sub
