@@ -153,9 +153,8 @@ Public Class FrmAssist
         ' The file's existence alone enables the interval; its text is only the minute count.
         If System.IO.File.Exists(filePath) = True Then
             enableIntervalMenuItem.Checked = True
-            Dim TextFilePath As String = Application.StartupPath & "\EnableInterval.txt"
-            If System.IO.File.Exists(TextFilePath) = True Then
-                Dim IntervalMin As String = System.IO.File.ReadAllText(Application.StartupPath & "\EnableInterval.txt").ToString
+            If System.IO.File.Exists(filePath) = True Then
+                Dim IntervalMin As String = System.IO.File.ReadAllText(filePath)
                 enableIntervalMenuItem.Text = "Enter Interval In " & IntervalMin & " Minutes"
                 ' IntervalMinutes is a String, so the parsed value is copied back as text; on a
                 ' failed parse that text becomes "0".
@@ -298,9 +297,8 @@ Public Class FrmAssist
     End Sub
 
     Private Sub helpMenuItem_Click(sender As Object, e As EventArgs) Handles helpMenuItem.Click
-        Dim objStartInfo As System.Diagnostics.Process = Nothing
         ' Starting a folder path opens it in the shell, not a program.
-        objStartInfo = Process.Start(Application.StartupPath)
+        Process.Start(Application.StartupPath)
     End Sub
 
     Private Sub createShortcutMenuItem_Click(sender As Object, e As EventArgs) Handles createShortcutMenuItem.Click
@@ -321,8 +319,8 @@ Public Class FrmAssist
             ' A sync opens only while the timer interval equals the current minute setting in
             ' milliseconds. Show is non-modal, so each matching tick opens another window.
             If Timer1.Interval = (IntervalMinutes * 60 * 1000) Then
-                Dim LastFrmObj As New FormSync(True, "")
-                LastFrmObj.Show()
+                Dim frmSyncObj As New FormSync(True, "")
+                frmSyncObj.Show()
             End If
 
         Catch ex As Exception
@@ -336,7 +334,7 @@ Public Class FrmAssist
             MsgBox("Sucessfully All Query Run." & vbNewLine & "No Error..!", MsgBoxStyle.Information)
 
         Else
-            MsgBox(allError.ToString, MsgBoxStyle.Exclamation)
+            MsgBox(allError, MsgBoxStyle.Exclamation)
 
         End If
     End Sub
@@ -347,22 +345,22 @@ Public Class FrmAssist
     End Sub
 
     Private Sub successDetailsMenuItem_Click(sender As Object, e As EventArgs) Handles successDetailsMenuItem.Click
-        MsgBox(allSucess.ToString)
+        MsgBox(allSucess)
     End Sub
 
     Private Sub syncLastYearMenuItem_Click(sender As Object, e As EventArgs) Handles syncLastYearMenuItem.Click
-        Dim LastFrmObj As New FormSync(True, 1)
+        Dim LastFrmObj As New FormSync(True, "1")
         LastFrmObj.ShowDialog()
     End Sub
 
     Private Sub syncCurrentYearMenuItem_Click(sender As Object, e As EventArgs) Handles syncCurrentYearMenuItem.Click
-        Dim LastFrmObj As New FormSync(True, "")
-        LastFrmObj.ShowDialog()
+        Dim frmSyncObj As New FormSync(True, "")
+        frmSyncObj.ShowDialog()
     End Sub
 
     Private Sub openApplicationMenuItem_Click(sender As Object, e As EventArgs) Handles openApplicationMenuItem.Click
-        Dim NewFrom As New FormSync(False, "")
-        NewFrom.ShowDialog()
+        Dim frmObj As New FormSync(False, "")
+        frmObj.ShowDialog()
     End Sub
 
     Private Sub downloadApplicationMenuItem_Click(sender As Object, e As EventArgs) Handles downloadApplicationMenuItem.Click
